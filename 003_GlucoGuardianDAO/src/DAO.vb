@@ -5,21 +5,20 @@ Public Class DAO
     Public Shared strConnection As String
     Public Shared WCF As New GlucoGuardian_WCF.GG_ServiceClient
 
-    Public Shared Sub SetWebService(ByVal strURL As String, ByVal strConn As String)
+    Public Shared Sub SetWebService(ByVal strURL As String)
         WCF.Endpoint.Address = New System.ServiceModel.EndpointAddress(strURL)
-        strConnection = strConn
     End Sub
 
     Public Shared Function ExecuteSQL(ByVal strInstruction As String) As Integer
         Try
-            Return WCF.ExecuteSQL(strConnection, strInstruction)
+            Return WCF.ExecuteSQL(strInstruction)
         Catch ex As Exception
             Throw ex
         End Try
     End Function
     Public Shared Function GetSQL(ByVal strInstruction As String) As String
         Try
-            Return WCF.GetSQL(strConnection, strInstruction)
+            Return WCF.GetSQL(strInstruction)
         Catch ex As Exception
             Throw ex
         End Try
@@ -28,7 +27,7 @@ Public Class DAO
     Public Shared Function GetAnalyzers(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_analyzers)
         Dim List As New List(Of GG_analyzers)
         Try
-            List = WCF.GetAnalyzers(strConnection, strCondition, strOrder)
+            List = WCF.GetAnalyzers(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -37,7 +36,7 @@ Public Class DAO
     Public Shared Function GetConfigurations(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_configuration)
         Dim List As New List(Of GG_configuration)
         Try
-            List = WCF.GetConfigurations(strConnection, strCondition, strOrder)
+            List = WCF.GetConfigurations(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -46,7 +45,7 @@ Public Class DAO
     Public Shared Function GetDestinations(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_destinations)
         Dim List As New List(Of GG_destinations)
         Try
-            List = WCF.GetDestinations(strConnection, strCondition, strOrder)
+            List = WCF.GetDestinations(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -55,7 +54,7 @@ Public Class DAO
     Public Shared Function GetLogs(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_logs)
         Dim List As New List(Of GG_logs)
         Try
-            List = WCF.GetLogs(strConnection, strCondition, strOrder)
+            List = WCF.GetLogs(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -64,7 +63,7 @@ Public Class DAO
     Public Shared Function GetMessages(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_messages)
         Dim List As New List(Of GG_messages)
         Try
-            List = WCF.GetMessages(strConnection, strCondition, strOrder)
+            List = WCF.GetMessages(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -73,7 +72,7 @@ Public Class DAO
     Public Shared Function GetPatients(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_patients)
         Dim List As New List(Of GG_patients)
         Try
-            List = WCF.GetPatients(strConnection, strCondition, strOrder)
+            List = WCF.GetPatients(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -82,7 +81,7 @@ Public Class DAO
     Public Shared Function GetResults(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_results)
         Dim List As New List(Of GG_results)
         Try
-            List = WCF.GetResults(strConnection, strCondition, strOrder)
+            List = WCF.GetResults(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -91,7 +90,7 @@ Public Class DAO
     Public Shared Function GetSections(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_sections)
         Dim List As New List(Of GG_sections)
         Try
-            List = WCF.GetSections(strConnection, strCondition, strOrder)
+            List = WCF.GetSections(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -100,7 +99,7 @@ Public Class DAO
     Public Shared Function GetServices(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_services)
         Dim List As New List(Of GG_services)
         Try
-            List = WCF.GetServices(strConnection, strCondition, strOrder)
+            List = WCF.GetServices(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -109,7 +108,7 @@ Public Class DAO
     Public Shared Function GetTests(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_tests)
         Dim List As New List(Of GG_tests)
         Try
-            List = WCF.GetTests(strConnection, strCondition, strOrder)
+            List = WCF.GetTests(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -118,7 +117,7 @@ Public Class DAO
     Public Shared Function GetUnits(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_units)
         Dim List As New List(Of GG_units)
         Try
-            List = WCF.GetUnits(strConnection, strCondition, strOrder)
+            List = WCF.GetUnits(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
@@ -127,10 +126,17 @@ Public Class DAO
     Public Shared Function GetUsers(ByVal strCondition As String, ByVal strOrder As String) As List(Of GG_users)
         Dim List As New List(Of GG_users)
         Try
-            List = WCF.GetUsers(strConnection, strCondition, strOrder)
+            List = WCF.GetUsers(strCondition, strOrder)
         Catch ex As Exception
             Throw ex
         End Try
         Return List
+    End Function
+    Public Shared Function InsertUserLogo(ByVal obj_User As GG_users) As Integer
+        Try
+            Return WCF.InsertUserLogo(obj_User)
+        Catch ex As Exception
+            Throw ex
+        End Try
     End Function
 End Class

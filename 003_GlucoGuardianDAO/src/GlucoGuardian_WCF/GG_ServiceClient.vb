@@ -31,60 +31,64 @@ Namespace GlucoGuardian_WCF
             MyBase.New(binding, remoteAddress)
         End Sub
         
-        Public Function ExecuteSQL(ByVal strConnection As String, ByVal strInstruction As String) As Integer Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.ExecuteSQL
-            Return MyBase.Channel.ExecuteSQL(strConnection, strInstruction)
+        Public Function ExecuteSQL(ByVal strInstruction As String) As Integer Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.ExecuteSQL
+            Return MyBase.Channel.ExecuteSQL(strInstruction)
         End Function
         
-        Public Function GetSQL(ByVal strConnection As String, ByVal strInstruction As String) As String Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetSQL
-            Return MyBase.Channel.GetSQL(strConnection, strInstruction)
+        Public Function GetSQL(ByVal strInstruction As String) As String Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetSQL
+            Return MyBase.Channel.GetSQL(strInstruction)
         End Function
         
-        Public Function GetAnalyzers(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_analyzers) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetAnalyzers
-            Return MyBase.Channel.GetAnalyzers(strConnection, strCondition, strOrder)
+        Public Function GetAnalyzers(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_analyzers) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetAnalyzers
+            Return MyBase.Channel.GetAnalyzers(strCondition, strOrder)
         End Function
         
-        Public Function GetConfigurations(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_configuration) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetConfigurations
-            Return MyBase.Channel.GetConfigurations(strConnection, strCondition, strOrder)
+        Public Function GetConfigurations(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_configuration) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetConfigurations
+            Return MyBase.Channel.GetConfigurations(strCondition, strOrder)
         End Function
         
-        Public Function GetDestinations(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_destinations) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetDestinations
-            Return MyBase.Channel.GetDestinations(strConnection, strCondition, strOrder)
+        Public Function GetDestinations(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_destinations) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetDestinations
+            Return MyBase.Channel.GetDestinations(strCondition, strOrder)
         End Function
         
-        Public Function GetLogs(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_logs) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetLogs
-            Return MyBase.Channel.GetLogs(strConnection, strCondition, strOrder)
+        Public Function GetLogs(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_logs) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetLogs
+            Return MyBase.Channel.GetLogs(strCondition, strOrder)
         End Function
         
-        Public Function GetMessages(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_messages) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetMessages
-            Return MyBase.Channel.GetMessages(strConnection, strCondition, strOrder)
+        Public Function GetMessages(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_messages) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetMessages
+            Return MyBase.Channel.GetMessages(strCondition, strOrder)
         End Function
         
-        Public Function GetPatients(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_patients) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetPatients
-            Return MyBase.Channel.GetPatients(strConnection, strCondition, strOrder)
+        Public Function GetPatients(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_patients) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetPatients
+            Return MyBase.Channel.GetPatients(strCondition, strOrder)
         End Function
         
-        Public Function GetResults(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_results) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetResults
-            Return MyBase.Channel.GetResults(strConnection, strCondition, strOrder)
+        Public Function GetResults(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_results) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetResults
+            Return MyBase.Channel.GetResults(strCondition, strOrder)
         End Function
         
-        Public Function GetSections(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_sections) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetSections
-            Return MyBase.Channel.GetSections(strConnection, strCondition, strOrder)
+        Public Function GetSections(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_sections) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetSections
+            Return MyBase.Channel.GetSections(strCondition, strOrder)
         End Function
         
-        Public Function GetServices(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_services) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetServices
-            Return MyBase.Channel.GetServices(strConnection, strCondition, strOrder)
+        Public Function GetServices(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_services) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetServices
+            Return MyBase.Channel.GetServices(strCondition, strOrder)
         End Function
         
-        Public Function GetTests(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_tests) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetTests
-            Return MyBase.Channel.GetTests(strConnection, strCondition, strOrder)
+        Public Function GetTests(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_tests) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetTests
+            Return MyBase.Channel.GetTests(strCondition, strOrder)
         End Function
         
-        Public Function GetUnits(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_units) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetUnits
-            Return MyBase.Channel.GetUnits(strConnection, strCondition, strOrder)
+        Public Function GetUnits(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_units) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetUnits
+            Return MyBase.Channel.GetUnits(strCondition, strOrder)
         End Function
         
-        Public Function GetUsers(ByVal strConnection As String, ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_users) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetUsers
-            Return MyBase.Channel.GetUsers(strConnection, strCondition, strOrder)
+        Public Function GetUsers(ByVal strCondition As String, ByVal strOrder As String) As System.Collections.Generic.List(Of GG_users) Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.GetUsers
+            Return MyBase.Channel.GetUsers(strCondition, strOrder)
+        End Function
+        
+        Public Function InsertUserLogo(ByVal obj_User As GG_users) As Integer Implements GlucoGuardian_DAO.GlucoGuardian_WCF.IGG_Service.InsertUserLogo
+            Return MyBase.Channel.InsertUserLogo(obj_User)
         End Function
     End Class
 End Namespace
