@@ -161,9 +161,9 @@ Partial Public Class Results
         If griResults.Items.Count = 0 Then
 
             Dim tt As New Telerik.Windows.Controls.Charting.ChartTitle
-            tt.Content = My.Resources.msg_Global
+            tt.Content = My.Resources.Resource.msg_Global
             chaGlobal.DefaultView.ChartTitle = tt
-            chaGlobal.DefaultView.ChartArea.NoDataString = My.Resources.msg_NoData
+            chaGlobal.DefaultView.ChartArea.NoDataString = My.Resources.Resource.msg_NoData
             chaGlobal.ItemsSource = Nothing
         Else
             Dim newList As New System.Collections.ObjectModel.ObservableCollection(Of Business.Logic.Objects.GG_results)
@@ -197,7 +197,7 @@ Partial Public Class Results
 
                 objChart.showLinesAxisY = False
 
-                objChart.noDataString = My.Resources.msg_NoData
+                objChart.noDataString = My.Resources.Resource.msg_NoData
 
                 objChart.legendPosition = legendPositions.bottom
                 objChart.categoryAxisX = "STA_name"
@@ -205,8 +205,8 @@ Partial Public Class Results
                 objChart.propertyAxisY = "STA_total"
 
                 objChart.chartType = chartTypes.bars
-                objChart.titleLegend = My.Resources.msg_Global & " (" & GlucoGuardian_DAO.DAO.GetSQL("SELECT TES_name FROM GG_tests WHERE TES_id_test=" & currentTest) & ")"
-                objChart.titleChart = My.Resources.msg_Global
+                objChart.titleLegend = My.Resources.Resource.msg_Global & " (" & GlucoGuardian_DAO.DAO.GetSQL("SELECT TES_name FROM GG_tests WHERE TES_id_test=" & currentTest) & ")"
+                objChart.titleChart = My.Resources.Resource.msg_Global
                 objChart.XAutoRange = True
                 objChart.YAutoRange = True
 
@@ -236,7 +236,7 @@ Partial Public Class Results
                     objChart.seriesColors.Add(gColors)
 
                     objChart.showTooltipSeries.Add(True)
-                    objChart.tooltipSeries.Add(My.Resources.msg_Service & ": " & entry.SER_description)
+                    objChart.tooltipSeries.Add(My.Resources.Resource.msg_Service & ": " & entry.SER_description)
                     objChart.lstPointRanges.Add(New StatisticsPresenter)
                     objChart.lstPointRanges.Add(New StatisticsPresenter)
                     objChart.namesSeries.Add(entry.SER_description)
@@ -263,9 +263,9 @@ Partial Public Class Results
         If griResults.Items.Count = 0 Then
 
             Dim tt As New Telerik.Windows.Controls.Charting.ChartTitle
-            tt.Content = My.Resources.msg_Service
+            tt.Content = My.Resources.Resource.msg_Service
             chaService.DefaultView.ChartTitle = tt
-            chaService.DefaultView.ChartArea.NoDataString = My.Resources.msg_NoData
+            chaService.DefaultView.ChartArea.NoDataString = My.Resources.Resource.msg_NoData
             chaService.ItemsSource = Nothing
         Else
             Dim newList As New System.Collections.ObjectModel.ObservableCollection(Of Business.Logic.Objects.GG_results)
@@ -292,7 +292,7 @@ Partial Public Class Results
 
                 objChart.showLinesAxisY = False
 
-                objChart.noDataString = My.Resources.msg_NoData
+                objChart.noDataString = My.Resources.Resource.msg_NoData
 
                 objChart.legendPosition = legendPositions.bottom
                 objChart.categoryAxisX = "STA_name"
@@ -302,7 +302,7 @@ Partial Public Class Results
                 objChart.chartType = chartTypes.pie
                 objChart.titleLegend = ""
 
-                objChart.titleChart = My.Resources.msg_Service & " " & cmbServices.Text
+                objChart.titleChart = My.Resources.Resource.msg_Service & " " & cmbServices.Text
 
                 objChart.XAutoRange = True
                 objChart.YAutoRange = True
@@ -332,7 +332,7 @@ Partial Public Class Results
 
                         lstDates.Add(stats)
                     Next
-                    objChart.tooltipSeries.Add(My.Resources.msg_Errors)
+                    objChart.tooltipSeries.Add(My.Resources.Resource.msg_Errors)
                 Else
                     For Each rango In lstRanges
                         result = ResultsTotalCount(currentTest, cmbServices.Text, rango.RAN_min, rango.RAN_max)
