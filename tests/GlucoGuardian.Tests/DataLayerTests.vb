@@ -86,8 +86,9 @@ Public Class DataLayerTests
         Assert.Contains(template, Function(c) c.CFG_section = "Test" AndAlso c.CFG_variable = "GLU_ranges")
         Assert.All(template, Sub(c) Assert.Equal("admin", c.USE_login))
 
+        ' The Users tab takes the highest id plus one as the new user's, then inserts the user.
+        Dim userId = CLng(DAO.GetSQL("SELECT TOP 1 USE_id_user FROM GG_users ORDER BY USE_id_user DESC")) + 1
         DAO.ExecuteSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('Manager','boss','pw','MANAGER',1)")
-        Dim userId = DAO.GetSQL("SELECT TOP 1 USE_id_user FROM GG_users ORDER BY USE_id_user DESC")
         For Each conf In template
             DAO.ExecuteSQL("INSERT INTO GG_configuration(USE_id_user,CFG_section,CFG_variable,CFG_value) VALUES(" & userId & ",'" & conf.CFG_section & "','" & conf.CFG_variable & "','" & conf.CFG_value & "')")
         Next

@@ -10,6 +10,8 @@ Imports System.Windows.Markup
 
 <Assembly: XmlnsDefinition("http://schemas.telerik.com/2008/xaml/presentation", "Telerik.Windows.Controls")>
 <Assembly: XmlnsDefinition("http://schemas.telerik.com/2008/xaml/presentation", "Telerik.Windows.Controls.TransitionEffects")>
+<Assembly: XmlnsDefinition("http://schemas.telerik.com/2008/xaml/presentation", "Telerik.Windows.Controls.GridView")>
+<Assembly: XmlnsDefinition("http://schemas.telerik.com/2008/xaml/presentation", "Telerik.Windows.Controls.Data.DataForm")>
 
 Namespace Telerik.Windows.Controls
 
@@ -20,8 +22,44 @@ Namespace Telerik.Windows.Controls
         Inherits Theme
     End Class
 
+    Public Class Office_BlackTheme
+        Inherits Theme
+    End Class
+
+    Public Class Office_BlueTheme
+        Inherits Theme
+    End Class
+
+    Public Class SummerTheme
+        Inherits Theme
+    End Class
+
+    Public Class VistaTheme
+        Inherits Theme
+    End Class
+
+    Public Class Windows7Theme
+        Inherits Theme
+    End Class
+
+    Public Class TransparentTheme
+        Inherits Theme
+    End Class
+
+    Public Class Expression_DarkTheme
+        Inherits Theme
+    End Class
+
+    Public Class MetroTheme
+        Inherits Theme
+    End Class
+
     Public NotInheritable Class StyleManager
         Public Shared Property ApplicationTheme As Theme
+        Public Shared ReadOnly ThemeProperty As DependencyProperty = DependencyProperty.RegisterAttached("Theme", GetType(Theme), GetType(StyleManager))
+        Public Shared Sub SetTheme(element As DependencyObject, value As Theme)
+            element.SetValue(ThemeProperty, value)
+        End Sub
     End Class
 
     Public Class RadTransitionControl
@@ -40,6 +78,89 @@ Namespace Telerik.Windows.Controls
 
     Public Class RadButton
         Inherits Button
+    End Class
+
+    Public Class RadComboBox
+        Inherits ComboBox
+    End Class
+
+    Public Class RadColorPicker
+        Inherits Control
+        Public Shared ReadOnly SelectedColorProperty As DependencyProperty = DependencyProperty.Register("SelectedColor", GetType(Media.Color), GetType(RadColorPicker),
+            New PropertyMetadata(Media.Colors.Black, Sub(d, e) CType(d, RadColorPicker).RaiseEvent_SelectedColorChanged()))
+        Public Property SelectedColor As Media.Color
+            Get
+                Return CType(GetValue(SelectedColorProperty), Media.Color)
+            End Get
+            Set(value As Media.Color)
+                SetValue(SelectedColorProperty, value)
+            End Set
+        End Property
+        Public Event SelectedColorChanged As EventHandler
+        Public Event DropDownClosed As EventHandler
+        Private Sub RaiseEvent_SelectedColorChanged()
+            RaiseEvent SelectedColorChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    Public Class RadTimePicker
+        Inherits Control
+        Public Shared ReadOnly SelectedTimeProperty As DependencyProperty = DependencyProperty.Register("SelectedTime", GetType(TimeSpan?), GetType(RadTimePicker))
+        Public Property SelectedTime As TimeSpan?
+            Get
+                Return CType(GetValue(SelectedTimeProperty), TimeSpan?)
+            End Get
+            Set(value As TimeSpan?)
+                SetValue(SelectedTimeProperty, value)
+            End Set
+        End Property
+        Public Event DropDownClosed As EventHandler
+    End Class
+
+    Public Class RadDatePicker
+        Inherits DatePicker
+        Public Event DropDownClosed As RoutedEventHandler
+    End Class
+
+    Public Class SelectionChangeEventArgs
+        Inherits EventArgs
+    End Class
+
+    ''' <summary>Setting SelectedItem raises SelectionChanged.</summary>
+    Public Class RadCarousel
+        Inherits ItemsControl
+        Private selected As Object
+        Public Property SelectedItem As Object
+            Get
+                Return selected
+            End Get
+            Set(value As Object)
+                selected = value
+                RaiseEvent SelectionChanged(Me, New SelectionChangeEventArgs)
+            End Set
+        End Property
+        Public Event SelectionChanged As EventHandler(Of SelectionChangeEventArgs)
+    End Class
+
+    Public Class RadDataForm
+        Inherits Control
+        Public Property ItemsSource As IEnumerable
+        Public Property CurrentItem As Object
+        Public Property AutoGenerateFields As Boolean = True
+        Public Property EditTemplate As DataTemplate
+        Public Property NewItemTemplate As DataTemplate
+        Public Event EditEnded As EventHandler(Of Data.DataForm.EditEndedEventArgs)
+        Public Event DeletingItem As EventHandler(Of ComponentModel.CancelEventArgs)
+    End Class
+
+    Public Class DataFormDataField
+        Inherits ContentControl
+        Public Property Label As Object
+        Public Property DataMemberBinding As Binding
+    End Class
+
+    Public Class GridViewRowEditEndedEventArgs
+        Inherits EventArgs
     End Class
 
     Public Class RadTabControl
@@ -77,6 +198,15 @@ Namespace Telerik.Windows.Controls
         Public Property ShowGroupPanel As Boolean = True
         Public Property RowDetailsTemplate As DataTemplate
         Public Property RowDetailsVisibilityMode As GridViewRowDetailsVisibilityMode
+        Public Property RowIndicatorVisibility As Visibility
+        Public ReadOnly Property SortDescriptors As New ObservableCollection(Of Telerik.Windows.Data.SortDescriptor)
+        Public Event RowEditEnded As EventHandler(Of GridViewRowEditEndedEventArgs)
+        Public Event DataLoaded As EventHandler
+
+        ''' <summary>Refreshes the rows from ItemsSource.</summary>
+        Public Sub Rebind()
+            Items.Refresh()
+        End Sub
     End Class
 
     Public Class GridViewColumn
@@ -91,6 +221,33 @@ Namespace Telerik.Windows.Controls
     Public Class GridViewDataColumn
         Inherits GridViewColumn
         Public Property DataMemberBinding As Binding
+        Public Property DataFormatString As String
+    End Class
+
+End Namespace
+
+Namespace Telerik.Windows.Controls.GridView
+
+    Public Class GridViewCell
+        Inherits ContentControl
+    End Class
+
+    Public Class GridViewHeaderCell
+        Inherits ContentControl
+    End Class
+
+End Namespace
+
+Namespace Telerik.Windows.Controls.Data.DataForm
+
+    Public Enum EditAction
+        Commit
+        Cancel
+    End Enum
+
+    Public Class EditEndedEventArgs
+        Inherits EventArgs
+        Public Property EditAction As EditAction
     End Class
 
 End Namespace
