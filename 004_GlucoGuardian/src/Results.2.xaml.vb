@@ -120,6 +120,33 @@ Partial Public Class Results
         End Try
     End Sub
 
+    ''' <summary>
+    ''' GetStatistics' second figures count the loaded results of the page's type and test.
+    ''' </summary>
+    Private Function MatchesCurrentTypeAndTest(ByVal res As GG_results) As Boolean
+        Return res.RES_type = currentType And res.TES_id_test = currentTest
+    End Function
+
+    Private Function MatchesTypeAndTestForRow(ByVal res As GG_results) As Boolean
+        Return MatchesCurrentTypeAndTest(res)
+    End Function
+
+    Private Function MatchesSelectedTypeAndTest(ByVal res As GG_results) As Boolean
+        Return MatchesCurrentTypeAndTest(res)
+    End Function
+
+    Private Function SelectResultRow(ByVal res As GG_results) As GG_results
+        Return res
+    End Function
+
+    Private Function SelectResultEntry(ByVal res As GG_results) As GG_results
+        Return res
+    End Function
+
+    Private Function SelectResultElement(ByVal res As GG_results) As GG_results
+        Return res
+    End Function
+
     Private Sub InitializeCombos()
         Try
             ResetCombos()

@@ -14,6 +14,43 @@ Imports Telerik.ReportViewer.WinForms
 Partial Public Class Results
     Inherits System.Windows.Controls.Page
 
+    ''' <summary>
+    ''' How many loaded results of a test and service lie in the range lowerLimit &lt; result &lt;=
+    ''' maxResult, within the chosen dates and times, as ChartGlobal and ChartService count them.
+    ''' A time window whose start is later than its end runs past midnight.
+    ''' </summary>
+    Private Function ResultsTotalCount(ByVal testId As Integer, ByVal service As String, ByVal lowerLimit As Integer, ByVal maxResult As Integer) As Integer
+        Dim filter As New ResultFilter With {.TestId = testId, .Description = service, .LowerLimit = lowerLimit, .MaxResult = maxResult, .Owner = Me}
+        Dim matches As Func(Of GG_results, Boolean)
+        If timFrom.SelectedTime.HasValue And timTo.SelectedTime.HasValue Then
+            Dim startTime As DateTime = Today.Add(timFrom.SelectedTime.Value)
+            Dim endTime As DateTime = Today.Add(timTo.SelectedTime.Value)
+            Dim pastMidnight As Boolean = startTime > endTime
+            If datFrom.SelectedDate.HasValue And datTo.SelectedDate.HasValue Then
+                Dim window As New ResultFilter.DateBoundedTimeFilter With {.StartTime = startTime, .EndTime = endTime, .Filter = filter}
+                If pastMidnight Then matches = AddressOf window.MatchesDateTimeWindow Else matches = AddressOf window.MatchesDateTimeFromStart
+            ElseIf datFrom.SelectedDate.HasValue Then
+                Dim window As New ResultFilter.TimeRangeFilter With {.StartTime = startTime, .EndTime = endTime, .Filter = filter}
+                If pastMidnight Then matches = AddressOf window.MatchesTimeRange Else matches = AddressOf window.MatchesAfterStart
+            ElseIf datTo.SelectedDate.HasValue Then
+                Dim window As New ResultFilter.DateRangeTimeFilter With {.StartTime = startTime, .EndTime = endTime, .Filter = filter}
+                If pastMidnight Then matches = AddressOf window.MatchesDateRangeToday Else matches = AddressOf window.MatchesDateRange
+            Else
+                Dim window As New ResultFilter.TodayTimeFilter With {.StartTime = startTime, .EndTime = endTime, .Filter = filter}
+                If pastMidnight Then matches = AddressOf window.MatchesTodayWindow Else matches = AddressOf window.MatchesTimeWindow
+            End If
+        ElseIf timTo.SelectedTime.HasValue Then
+            If datFrom.SelectedDate.HasValue And datTo.SelectedDate.HasValue Then matches = AddressOf filter.MatchesFullRange Else matches = AddressOf filter.MatchesToTime
+        ElseIf timFrom.SelectedTime.HasValue Then
+            matches = AddressOf filter.MatchesFromTime
+        ElseIf datFrom.SelectedDate.HasValue Then
+            matches = AddressOf filter.MatchesFromDate
+        Else
+            matches = AddressOf filter.MatchesBase
+        End If
+        Return lstResults.Where(matches).Count()
+    End Function
+
     Partial Friend Class ResultFilter
         ''' <summary>
         ''' A result matches the value range when LowerLimit &lt; value &lt;= MaxResult; with 70 and

@@ -34,65 +34,6 @@ Partial Public Class Results
 
 #End Region
 
-#Region " Controls "
-
-    Friend WithEvents tabResults As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents lblResults As System.Windows.Controls.TextBlock
-    Friend WithEvents cmbResultsTests As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents tabQC As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents lblQC As System.Windows.Controls.TextBlock
-    Friend WithEvents cmbQCTests As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents tabErrors As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents btnErrors As Telerik.Windows.Controls.RadButton
-    Friend WithEvents btnShowReport As Telerik.Windows.Controls.RadButton
-    Friend WithEvents btnRefresh As Telerik.Windows.Controls.RadButton
-    Friend WithEvents btnResetFilters As Telerik.Windows.Controls.RadButton
-    Friend WithEvents datFrom As Telerik.Windows.Controls.RadDatePicker
-    Friend WithEvents lblDateFrom As System.Windows.Controls.Label
-    Friend WithEvents lblService As System.Windows.Controls.Label
-    Friend WithEvents cmbServices As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents timFrom As Telerik.Windows.Controls.RadTimePicker
-    Friend WithEvents lblHourFrom As System.Windows.Controls.Label
-    Friend WithEvents datTo As Telerik.Windows.Controls.RadDatePicker
-    Friend WithEvents timTo As Telerik.Windows.Controls.RadTimePicker
-    Friend WithEvents cmbPeriods As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents cmbSections As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents lblSection As System.Windows.Controls.Label
-    Friend WithEvents griResults As Telerik.Windows.Controls.RadGridView
-    Friend WithEvents lblOperator As System.Windows.Controls.Label
-    Friend WithEvents cmbOperators As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents lblAnalyzer As System.Windows.Controls.Label
-    Friend WithEvents cmbAnalyzers As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents lblPatient As System.Windows.Controls.Label
-    Friend WithEvents cmbPatients As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents btnTotal As Telerik.Windows.Controls.RadButton
-    Friend WithEvents btnCV As Telerik.Windows.Controls.RadButton
-    Friend WithEvents btnSD As Telerik.Windows.Controls.RadButton
-    Friend WithEvents RadTabControl1 As Telerik.Windows.Controls.RadTabControl
-    Friend WithEvents tabGlobal As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents chaGlobal As Telerik.Windows.Controls.RadChart
-    Friend WithEvents tabService As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents chaService As Telerik.Windows.Controls.RadChart
-    Friend WithEvents tab24h As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents DailyChart As Telerik.Windows.Controls.RadChart
-    Friend WithEvents tabQCRanges As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents chaQCRanges As Telerik.Windows.Controls.RadChart
-    Friend WithEvents tabLineal As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents chaLineal As Telerik.Windows.Controls.RadChart
-    Friend WithEvents TabLJ As Telerik.Windows.Controls.RadTabItem
-    Friend WithEvents chaLeveyJennings As Telerik.Windows.Controls.RadChart
-    Friend WithEvents btnAverage As Telerik.Windows.Controls.RadButton
-    Friend WithEvents canQCOptions As System.Windows.Controls.Canvas
-    Friend WithEvents lblReactive As System.Windows.Controls.Label
-    Friend WithEvents cmbReactive As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents lblControl As System.Windows.Controls.Label
-    Friend WithEvents cmbControl As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents lblLevel As System.Windows.Controls.Label
-    Friend WithEvents cmbLevel As Telerik.Windows.Controls.RadComboBox
-    Friend WithEvents lblTitle As System.Windows.Controls.Label
-
-#End Region
-
 #Region " Constructor "
 
     Public Sub New()

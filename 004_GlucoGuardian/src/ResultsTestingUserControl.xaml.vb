@@ -18,8 +18,8 @@ Partial Public Class Results
                 If datTo.SelectedDate.ToString() <> "" Then strFilter = strFilter & My.Resources.Resource.msg_EndDate & ": " & Format(datTo.SelectedDate, "dd/MM/yyyy") & vbNewLine
                 ' A TimeSpan prints as "hh:mm:ss". Dropping the last three characters keeps hours
                 ' and minutes, so "08:30:00" shows as "08:30".
-                If timFrom.SelectedTime.ToString() <> "" Then strFilter = strFilter & My.Resources.Resource.msg_StartHour & ": " & Left(timFrom.SelectedTime.Value.ToString, Len(timFrom.SelectedTime.Value.ToString) - 3) & vbNewLine
-                If timTo.SelectedTime.ToString() <> "" Then strFilter = strFilter & My.Resources.Resource.msg_EndHour & ": " & Left(timTo.SelectedTime.Value.ToString, Len(timTo.SelectedTime.Value.ToString) - 3) & vbNewLine
+                If timFrom.SelectedTime.ToString() <> "" Then strFilter = strFilter & My.Resources.Resource.msg_StartHour & ": " & Strings.Left(timFrom.SelectedTime.Value.ToString, Len(timFrom.SelectedTime.Value.ToString) - 3) & vbNewLine
+                If timTo.SelectedTime.ToString() <> "" Then strFilter = strFilter & My.Resources.Resource.msg_EndHour & ": " & Strings.Left(timTo.SelectedTime.Value.ToString, Len(timTo.SelectedTime.Value.ToString) - 3) & vbNewLine
                 ' Empty combo text means no filter on that field, so the line is left out. Lines
                 ' appear in this fixed order.
                 If cmbOperators.Text <> "" Then strFilter = strFilter & My.Resources.Resource.msg_Operator & ": " & cmbOperators.Text & vbNewLine

@@ -266,4 +266,24 @@ Public Class GG_results
         End Set
     End Property
 
+    ''' <summary>
+    ''' An error reading: no result, with the analyzer's incidence in its place. Worked out from
+    ''' the row's own fields, so it is not on the service's wire.
+    ''' </summary>
+    ReadOnly Property RES_error() As Boolean
+        Get
+            Return Me._RES_result = 0 And Not String.IsNullOrEmpty(Me._RES_incidence)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The result's test, by which the QC ranges chart splits its points into series. Worked out
+    ''' from the row's own fields, so it is not on the service's wire.
+    ''' </summary>
+    ReadOnly Property RESU_TES_ID() As Int32
+        Get
+            Return Me._TES_id_test
+        End Get
+    End Property
+
 End Class

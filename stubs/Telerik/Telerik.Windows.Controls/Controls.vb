@@ -192,7 +192,8 @@ Namespace Telerik.Windows.Controls
 
     Public Class RadGridView
         Inherits MultiSelector
-        Public ReadOnly Property Columns As New ObservableCollection(Of GridViewColumn)
+        Public ReadOnly Property Columns As New GridViewColumnCollection
+        Public ReadOnly Property FilterDescriptors As New ObservableCollection(Of Telerik.Windows.Data.IFilterDescriptor)
         Public Property AutoGenerateColumns As Boolean = True
         Public Property IsReadOnly As Boolean
         Public Property ShowGroupPanel As Boolean = True
@@ -209,8 +210,19 @@ Namespace Telerik.Windows.Controls
         End Sub
     End Class
 
+    ''' <summary>The grid's columns, also found by their UniqueName.</summary>
+    Public Class GridViewColumnCollection
+        Inherits ObservableCollection(Of GridViewColumn)
+        Default Public Overloads ReadOnly Property Item(uniqueName As String) As GridViewColumn
+            Get
+                Return Me.FirstOrDefault(Function(c) c.UniqueName = uniqueName)
+            End Get
+        End Property
+    End Class
+
     Public Class GridViewColumn
         Inherits FrameworkContentElement
+        Public Property IsVisible As Boolean = True
         Public Property Header As Object
         Public Property UniqueName As String
         Public Property Width As GridLength
