@@ -75,26 +75,32 @@ Friend Class TdsSession
             Using client
                 Do
                     Dim type As Byte
-                    Dim message = ReadMessage(type)
+                    Dim resetConnection As Boolean
+                    Dim message = ReadMessage(type, resetConnection)
                     If message Is Nothing Then Exit Do
+                    Dim reply As Byte()
                     Select Case type
                         Case PreLogin
-                            Send(PreLoginResponse())
+                            reply = PreLoginResponse()
                         Case Login7
                             Dim requested = BitConverter.ToInt32(message, 8)
                             Send(LoginResponse(requested))
                             packetSize = requested
+                            Continue Do
                         Case SqlBatch
                             Dim headers = BitConverter.ToInt32(message, 0)
                             Dim sql = Encoding.Unicode.GetString(message, headers, message.Length - headers)
-                            Send(Answer(database.Execute(sql, New Dictionary(Of String, Object)), sql, False))
+                            reply = Answer(database.Execute(sql, New Dictionary(Of String, Object)), sql, False)
                         Case Rpc
-                            Send(RpcResponse(message))
+                            reply = RpcResponse(message)
                         Case Attention
-                            Send(Done(DoneToken, DoneAttention, 0, 0))
+                            reply = Done(DoneToken, DoneAttention, 0, 0)
                         Case Else
                             Exit Do
                     End Select
+                    ' A pooled connection taken up again asks for a reset: acknowledge it first.
+                    If resetConnection Then reply = {CByte(&HE3), CByte(3), CByte(0), CByte(18), CByte(0), CByte(0)}.Concat(reply).ToArray()
+                    Send(reply)
                 Loop
             End Using
         Catch ex As IOException
@@ -106,12 +112,14 @@ Friend Class TdsSession
 #Region " Packets "
 
     ''' <summary>The payload of one message (its packets joined), or Nothing when the client has gone.</summary>
-    Private Function ReadMessage(ByRef type As Byte) As Byte()
+    Private Function ReadMessage(ByRef type As Byte, ByRef resetConnection As Boolean) As Byte()
         Dim message As New MemoryStream
+        resetConnection = False
         Do
             Dim header = ReadExactly(8)
             If header Is Nothing Then Return Nothing
             type = header(0)
+            If (header(1) And &H18) <> 0 Then resetConnection = True
             Dim length = (CInt(header(2)) << 8) Or header(3)
             Dim body = ReadExactly(length - 8)
             If body Is Nothing Then Return Nothing
@@ -137,9 +145,9 @@ Friend Class TdsSession
             Dim size = Math.Min(packetSize - 8, payload.Length - offset)
             Dim last = offset + size >= payload.Length
             packetId = CByte((packetId + 1) Mod 256)
-            Dim header As Byte() = {TabularResult, CByte(If(last, 1, 0)), CByte((size + 8) >> 8), CByte((size + 8) And &HFF), 0, &H34, packetId, 0}
-            stream.Write(header, 0, 8)
-            stream.Write(payload, offset, size)
+            Dim packet As Byte() = {TabularResult, CByte(If(last, 1, 0)), CByte((size + 8) >> 8), CByte((size + 8) And &HFF), 0, &H34, packetId, 0}
+            packet = packet.Concat(payload.Skip(offset).Take(size)).ToArray()
+            stream.Write(packet, 0, packet.Length)
             offset += size
             If last Then Exit Do
         Loop

@@ -4,7 +4,6 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.ServiceModel
-Imports SqlServerStandIn
 Imports Xunit
 
 ''' <summary>
@@ -15,22 +14,24 @@ Public Class ServiceFixture
     Implements IDisposable
 
     Public ReadOnly Address As String
-    Private ReadOnly database As TdsServer
+    Private ReadOnly database As Process
     Private ReadOnly host As ServiceHost
 
     Public Sub New()
-        Dim scripts = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database")
-        Dim backend As New SqliteBackend(":memory:")
-        backend.RunScript(File.ReadAllText(Path.Combine(scripts, "GlucoGuardian.schema.sql")))
-        backend.RunScript(File.ReadAllText(Path.Combine(scripts, "GlucoGuardian.seed.sql")))
-        database = New TdsServer(0, backend)
-        database.Start()
+        ' The stand-in runs as its own process, as it does beside the self-hosted service.
+        Dim folder = AppDomain.CurrentDomain.BaseDirectory
+        Dim standIn = Path.Combine(folder, "SqlServerStandIn.exe")
+        Dim arguments = "0 :memory: """ & Path.Combine(folder, "Database", "GlucoGuardian.schema.sql") & """ """ & Path.Combine(folder, "Database", "GlucoGuardian.seed.sql") & """"
+        Dim onMono = Type.GetType("Mono.Runtime") IsNot Nothing
+        database = Process.Start(New ProcessStartInfo(If(onMono, "mono", standIn), If(onMono, """" & standIn & """ ", "") & arguments) With
+                                 {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim port = database.StandardOutput.ReadLine().Split(","c).Last()
 
         ' The service reads GlucoGuardianCS from this process's configuration, loaded once and read-only.
         Dim setting = ConfigurationManager.ConnectionStrings("GlucoGuardianCS")
-        GetType(ConfigurationElement).GetField(If(Type.GetType("Mono.Runtime") Is Nothing, "_bReadOnly", "readOnly"),
+        GetType(ConfigurationElement).GetField(If(onMono, "readOnly", "_bReadOnly"),
                                                BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(setting, False)
-        setting.ConnectionString = "Data Source=127.0.0.1," & database.Port & ";User ID=gluco;Password=gluco;Encrypt=False"
+        setting.ConnectionString = "Data Source=127.0.0.1," & port & ";User ID=gluco;Password=gluco;Encrypt=False"
 
         Address = "http://127.0.0.1:" & FreePort() & "/GG_Service.svc"
         host = New ServiceHost(GetType(GlucoGuardian_WCF.GG_Service), New Uri(Address))
@@ -54,7 +55,7 @@ Public Class ServiceFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         host.Close()
-        database.Stop()
+        database.Kill()
     End Sub
 
 End Class
