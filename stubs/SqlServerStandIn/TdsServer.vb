@@ -1,6 +1,8 @@
 ' Stand-in for SQL Server: a TDS 7.4 listener on 127.0.0.1 that System.Data.SqlClient reaches with a
 ' plain connection string (Encrypt=False). It answers pre-login without encryption, accepts any
-' login, and hands SQL batches and sp_executesql calls on to SQLite (SqliteBackend).
+' login, and hands SQL batches and sp_executesql calls on to SQLite (SqliteBackend). It answers the
+' Transaction Manager's begin, commit and rollback as SQL Server does, but the statements between them
+' still run at once on SQLite: nothing is held back or undone.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -52,7 +54,7 @@ End Class
 Friend Class TdsSession
 
     Private Const PreLogin As Byte = &H12, Login7 As Byte = &H10, SqlBatch As Byte = &H1, Rpc As Byte = &H3,
-                  Attention As Byte = &H6, TabularResult As Byte = &H4
+                  Attention As Byte = &H6, TransactionManager As Byte = &HE, TabularResult As Byte = &H4
     Private Const DoneToken As Byte = &HFD, DoneProcToken As Byte = &HFE, DoneInProcToken As Byte = &HFF
     Private Const DoneMore As UShort = &H1, DoneError As UShort = &H2, DoneCount As UShort = &H10, DoneAttention As UShort = &H20
     ' Latin1_General_CI_AS
@@ -63,6 +65,8 @@ Friend Class TdsSession
     Private ReadOnly database As SqliteBackend
     Private packetSize As Integer = 4096
     Private packetId As Byte
+    Private transactionDescriptor As Long
+    Private Shared lastTransaction As Long
 
     Public Sub New(client As TcpClient, database As SqliteBackend)
         Me.client = client
@@ -95,8 +99,10 @@ Friend Class TdsSession
                             reply = RpcResponse(message)
                         Case Attention
                             reply = Done(DoneToken, DoneAttention, 0, 0)
+                        Case TransactionManager
+                            reply = TransactionResponse(message)
                         Case Else
-                            Exit Do
+                            reply = Failure("The stand-in does not take TDS messages of type 0x" & type.ToString("X2"), DoneToken)
                     End Select
                     ' A pooled connection taken up again asks for a reset: acknowledge it first.
                     If resetConnection Then reply = {CByte(&HE3), CByte(3), CByte(0), CByte(18), CByte(0), CByte(0)}.Concat(reply).ToArray()
@@ -300,6 +306,29 @@ Friend Class TdsSession
             value.Write(m, pos, chunk)
             pos += chunk
         Loop
+    End Function
+
+    ''' <summary>A Transaction Manager request: begin (5), commit (7) or rollback (8), each told by ENVCHANGE 8, 9 or 10.</summary>
+    Private Function TransactionResponse(message As Byte()) As Byte()
+        Dim requestType = BitConverter.ToUInt16(message, BitConverter.ToInt32(message, 0))
+        Dim tokens As New MemoryStream
+        Dim w As New BinaryWriter(tokens)
+        Select Case requestType
+            Case 5
+                transactionDescriptor = Interlocked.Increment(lastTransaction)
+                EnvChange(w, 8, Descriptor(), {0})
+            Case 7, 8
+                EnvChange(w, CByte(If(requestType = 7, 9, 10)), {0}, Descriptor())
+                transactionDescriptor = 0
+            Case Else
+                Return Failure("The stand-in does not take Transaction Manager requests of type " & requestType, DoneToken)
+        End Select
+        w.Write(Done(DoneToken, 0, 0, 0))
+        Return tokens.ToArray()
+    End Function
+
+    Private Function Descriptor() As Byte()
+        Return {CByte(8)}.Concat(BitConverter.GetBytes(transactionDescriptor)).ToArray()
     End Function
 
 #End Region
