@@ -966,7 +966,7 @@ Public Class GG_Service
             command.Parameters.Add(parameter)
 
             Dim par1 As New SqlParameter("@USE_logo", SqlDbType.Image)
-            par1.Value = obj_User.USE_logo
+            par1.Value = If(CObj(obj_User.USE_logo), DBNull.Value)
             command.Parameters.Add(par1)
 
             output = command.ExecuteNonQuery 'Return 1 if the insertion is possible

@@ -180,6 +180,7 @@ Partial Public Class Configuration : Inherits Page
                 Dim imageLogo As New BmpBitmapEncoder
                 imageLogo.Frames.Add(BitmapFrame.Create(New Uri(imgLogo.Source.ToString, UriKind.RelativeOrAbsolute)))
                 imageLogo.Save(ms)
+                ms.Position = 0
                 Dim img As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
 
                 'Save to database
@@ -646,9 +647,11 @@ Partial Public Class Configuration : Inherits Page
                 chkActive.IsChecked = True
             End If
 
-            'Update available sections
+            'Update available sections: the selected user's
             cmbSections.Items.Clear()
-            Dim sections() As String = Split(MainWindow.GetVariable("User", "Sections"), "|")
+            Dim sections() As String = Split((From cfg In DAO.GetConfigurations("", "")
+                                              Where cfg.USE_id_user = selectedUser.USE_id_user And cfg.CFG_section = "User" And cfg.CFG_variable = "Sections"
+                                              Select cfg.CFG_value).FirstOrDefault(), "|")
             For Each section In DAO.GetSections("", "")
                 Dim sItem As New SectionItem
                 Dim itemName As String = RTrim(section.SEC_description)
@@ -742,11 +745,9 @@ Partial Public Class Configuration : Inherits Page
 
             ElseIf isNewUser = True Then
                 'new user
-                'the user id_user to be saved is the bigger id + 1
-                userId = DAO.GetSQL("SELECT TOP 1 USE_id_user FROM GG_users ORDER BY USE_id_user DESC")
-                userId = userId + 1
+                'the user id_user to be saved is the one the database gives the new row
+                userId = DAO.GetSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('" & SqlText(txtName.Text) & "','" & SqlText(txtLogin.Text) & "','" & SqlText(txtPassword.Password) & "','" & SqlText(cmbType.Text) & "'," & active & ")" & ";SELECT SCOPE_IDENTITY()")
                 txtUserID.Text = userId
-                DAO.ExecuteSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('" & SqlText(txtName.Text) & "','" & SqlText(txtLogin.Text) & "','" & SqlText(txtPassword.Password) & "','" & SqlText(cmbType.Text) & "'," & active & ")")
 
                 For Each conf In DAO.GetConfigurations("GG_configuration.USE_id_user=1", "")
                     DAO.ExecuteSQL("INSERT INTO GG_configuration(USE_id_user,CFG_section,CFG_variable,CFG_value) VALUES(" & userId & ",'" & SqlText(conf.CFG_section) & "','" & SqlText(conf.CFG_variable) & "','" & SqlText(conf.CFG_value) & "')")

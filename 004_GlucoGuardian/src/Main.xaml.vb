@@ -117,9 +117,9 @@ Partial Public Class MainWindow
     Public Shared Function GetVariable(strSection As String, strVariable As String) As String
         Dim strValue As String = ""
         Try
-            strValue = (From cfg In userConfig _
+            strValue = If((From cfg In userConfig _
                         Where cfg.CFG_section = strSection And cfg.CFG_variable = strVariable _
-                        Select cfg).ElementAtOrDefault(0).CFG_value
+                        Select cfg).ElementAtOrDefault(0)?.CFG_value, "")
 
         Catch ex As Exception
             Call ExceptionManagement(System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, ex)
@@ -137,7 +137,12 @@ Partial Public Class MainWindow
     Public Shared Sub ExceptionManagement(ByVal strMethod As String, ByVal exc As Exception)
         Console.WriteLine(strMethod + ": " + exc.Message)
         ShowMessage(strMethod + ": " + exc.Message)
-        SaveLog(strMethod, exc.Message)
+        Try
+            SaveLog(strMethod, exc.Message)
+        Catch
+            ' The log is written through the database or service that may have failed; the
+            ' message has been shown already.
+        End Try
     End Sub
 
     Public Shared Sub SaveLog(ByVal strMethod As String, ByVal strMessage As String)

@@ -33,9 +33,8 @@ Partial Public Class Messages
                 If Me.treDestinations.CheckedItems.Count <> 0 Then
                     Dim subjectCleared As String = Replace(Me.txtSubject.Text, "'", "´")
                     Dim messageCleared As String = Replace(Me.txtMessage.Text, "'", "´")
-                    DAO.ExecuteSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(" & MainWindow.logedUser.USE_id_user & ",'" & subjectCleared & "','" & messageCleared & "','" & Format(Now(), "yyyyMMdd HH:mm:ss") & "')")
+                    Dim idMessage As Long = CLng(DAO.GetSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(" & MainWindow.logedUser.USE_id_user & ",'" & subjectCleared & "','" & messageCleared & "','" & Format(Now(), "yyyyMMdd HH:mm:ss") & "')" & ";SELECT SCOPE_IDENTITY()"))
                     MainWindow.SaveLog(System.Reflection.MethodBase.GetCurrentMethod().Name.ToString(), "New message added, subject:" & subjectCleared)
-                    Dim idMessage As Long = CLng(DAO.GetSQL("SELECT IDENT_CURRENT ('GG_messages')"))
                     For Each item In treDestinations.CheckedItems
                         Dim user As New GG_users
                         user = CType(item, GG_users)
@@ -91,7 +90,7 @@ Partial Public Class Messages
         End Try
     End Sub
 
-    Private Sub txtMessage_KeyDown(sender As Object, e As System.Windows.Input.KeyEventArgs) Handles txtMessage.KeyDown
+    Private Sub txtMessage_KeyUp(sender As Object, e As System.Windows.Input.KeyEventArgs) Handles txtMessage.KeyUp
         Try
             Dim available As Integer = (250 - Len(Me.txtMessage.Text))
             If available >= 0 Then Me.txtChars.Content = available

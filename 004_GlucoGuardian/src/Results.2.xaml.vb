@@ -91,7 +91,7 @@ Partial Public Class Results
 
             btnTotal.Content = My.Resources.Resource.msg_Total & ": " & N & " / " & maxRes
 
-            media = lstResults.Where(AddressOf MatchesTypeAndTestForRow).Select(AddressOf SelectResultEntry).Sum(Function(r) r.RES_result) / maxRes
+            media = If(maxRes = 0, 0, lstResults.Where(AddressOf MatchesTypeAndTestForRow).Select(AddressOf SelectResultEntry).Sum(Function(r) r.RES_result) / maxRes)
 
             ' The format gives one decimal and a group separator, so 1234.56 shows as "1,234.6".
             btnAverage.Content = My.Resources.Resource.msg_Average & ": " & Format(avgGrid, "###,##0.#") & " / " & Format(media, "###,##0.#")
@@ -225,6 +225,12 @@ Partial Public Class Results
             cmbPatients.Items.Clear()
 
             cmbServices.Items.Clear()
+
+            cmbControl.Items.Clear()
+
+            cmbLevel.Items.Clear()
+
+            cmbReactive.Items.Clear()
         Catch ex As Exception
             MainWindow.ExceptionManagement(Reflection.MethodBase.GetCurrentMethod().Name.ToString(), ex)
         End Try

@@ -331,7 +331,7 @@ Partial Public Class Results
         If griResults.Items.Count = 0 Then
             'If there is no data shown a empty chart with a specific message for that gridview 
             Dim emptyTitle As New ChartTitle()
-            emptyTitle.Content = My.Resources.Resource.msg_QCRanges
+            emptyTitle.Content = "Levey-Jennings"
             chaLeveyJennings.DefaultView.ChartTitle = emptyTitle
 
             'If the grid is empty show an initial message letting know that doesnt exists information to show
@@ -371,8 +371,8 @@ Partial Public Class Results
 
                 GGchart.AxisXStep = ChartCreator.GG_charts.CalculateStep(minDate, maxDate)
 
-                'The Y axis step is equal to the SDDeviation of a result
-                GGchart.AxisYStep = CInt(SDGrid)
+                'The Y axis step is equal to the SDDeviation of a result, or 1 when all results are equal
+                GGchart.AxisYStep = If(SDGrid > 0, SDGrid, 1)
 
                 GGchart.firstDate = minDate
                 GGchart.lastDate = maxDate

@@ -70,15 +70,15 @@ Partial Public Class Results
         ''' already fails. Only the end time is checked; timFrom is ignored here.
         ''' </summary>
         Public Function MatchesFullRange(ByVal r As GG_results) As Boolean
-            ' Adding one day to the end date lets results from the whole last day through: an end
-            ' of 5 May 00:00 becomes a bound of 6 May 00:00. An empty datFrom makes its comparison
+            ' Results before the day after the end date pass, so the whole last day is in: an end
+            ' of 5 May gives a bound below 6 May 00:00. An empty datFrom makes its comparison
             ' Nothing, and GetValueOrDefault turns that into False, so the result is excluded.
             Return (r.RES_result > LowerLimit And
                 r.RES_result <= MaxResult And
                 r.TES_id_test = TestId And
                 r.SER_description = Description And
                 r.RES_date >= Owner.datFrom.SelectedDate And
-                r.RES_date <= Owner.datTo.SelectedDate.Value.AddDays(1) And
+                r.RES_date < Owner.datTo.SelectedDate.Value.Date.AddDays(1) And
                 r.RES_hour.TimeOfDay.Ticks <= Owner.timTo.SelectedTime.Value.Ticks).GetValueOrDefault()
         End Function
 
@@ -244,7 +244,7 @@ Partial Public Class Results
             End Sub
 
             ''' <summary>
-            ''' Midnight-wrapping window for dates up to datTo plus one day.
+            ''' Midnight-wrapping window for dates up to and including datTo.
             ''' </summary>
             Public Function MatchesDateRangeToday(ByVal r As GG_results) As Boolean
                 Return r.RES_result > Filter.LowerLimit And
@@ -252,21 +252,21 @@ Partial Public Class Results
                     r.RES_result <= Filter.MaxResult And
                     r.TES_id_test = Filter.TestId And
                     r.SER_description = Filter.Description And
-                    r.RES_date <= Filter.Owner.datTo.SelectedDate.Value.AddDays(1) And
+                    r.RES_date < Filter.Owner.datTo.SelectedDate.Value.Date.AddDays(1) And
                     (r.RES_hour.TimeOfDay.Ticks >= StartTime.TimeOfDay.Ticks And r.RES_hour.TimeOfDay.Ticks <= New DateTime(Now.Year, Now.Month, Now.Day, 23, 59, 59).TimeOfDay.Ticks Or
                      r.RES_hour.TimeOfDay.Ticks >= New DateTime(Now.Year, Now.Month, Now.Day, 0, 0, 0).TimeOfDay.Ticks And r.RES_hour.TimeOfDay.Ticks <= EndTime.TimeOfDay.Ticks)
 
             End Function
 
             ''' <summary>
-            ''' Same-day window for dates up to datTo plus one day.
+            ''' Same-day window for dates up to and including datTo.
             ''' </summary>
             Public Function MatchesDateRange(ByVal r As GG_results) As Boolean
                 Return r.RES_result > Filter.LowerLimit And
                     r.RES_result <= Filter.MaxResult And
                     r.TES_id_test = Filter.TestId And
                     r.SER_description = Filter.Description And
-                    r.RES_date <= Filter.Owner.datTo.SelectedDate.Value.AddDays(1) And
+                    r.RES_date < Filter.Owner.datTo.SelectedDate.Value.Date.AddDays(1) And
                     r.RES_hour.TimeOfDay.Ticks >= StartTime.TimeOfDay.Ticks And
                     r.RES_hour.TimeOfDay.Ticks <= EndTime.TimeOfDay.Ticks
             End Function
@@ -274,7 +274,7 @@ Partial Public Class Results
         End Class
 
         ''' <summary>
-        ''' Both From and To dates bound the result, with To extended by one day.
+        ''' Both From and To dates bound the result, the whole To day included.
         ''' </summary>
         Friend Class DateBoundedTimeFilter
             Public EndTime, StartTime As DateTime
@@ -294,7 +294,7 @@ Partial Public Class Results
             End Sub
 
             ''' <summary>
-            ''' Midnight-wrapping window between datFrom and datTo plus one day. An empty datFrom
+            ''' Midnight-wrapping window between datFrom and datTo, both included. An empty datFrom
             ''' excludes every result.
             ''' </summary>
             Public Function MatchesDateTimeWindow(ByVal r As GG_results) As Boolean
@@ -304,13 +304,13 @@ Partial Public Class Results
                        And r.TES_id_test = Filter.TestId _
                        And r.SER_description = Filter.Description _
                        And r.RES_date >= Filter.Owner.datFrom.SelectedDate _
-                       And r.RES_date <= Filter.Owner.datTo.SelectedDate.Value.AddDays(1) _
+                       And r.RES_date < Filter.Owner.datTo.SelectedDate.Value.Date.AddDays(1) _
                        And (r.RES_hour.TimeOfDay.Ticks >= StartTime.TimeOfDay.Ticks And r.RES_hour.TimeOfDay.Ticks <= New DateTime(Now.Year, Now.Month, Now.Day, 23, 59, 59).TimeOfDay.Ticks Or
                             r.RES_hour.TimeOfDay.Ticks >= New DateTime(Now.Year, Now.Month, Now.Day, 0, 0, 0).TimeOfDay.Ticks And r.RES_hour.TimeOfDay.Ticks <= EndTime.TimeOfDay.Ticks)).GetValueOrDefault()
             End Function
 
             ''' <summary>
-            ''' Same-day window between datFrom and datTo plus one day.
+            ''' Same-day window between datFrom and datTo, both included.
             ''' </summary>
             Public Function MatchesDateTimeFromStart(ByVal r As GG_results) As Boolean
                 Return (r.RES_result > Filter.LowerLimit _
@@ -318,7 +318,7 @@ Partial Public Class Results
                 And r.TES_id_test = Filter.TestId _
                 And r.SER_description = Filter.Description _
                 And r.RES_date >= Filter.Owner.datFrom.SelectedDate _
-                And r.RES_date <= Filter.Owner.datTo.SelectedDate.Value.AddDays(1) _
+                And r.RES_date < Filter.Owner.datTo.SelectedDate.Value.Date.AddDays(1) _
                 And r.RES_hour.TimeOfDay.Ticks >= StartTime.TimeOfDay.Ticks _
                 And r.RES_hour.TimeOfDay.Ticks <= EndTime.TimeOfDay.Ticks).GetValueOrDefault()
 

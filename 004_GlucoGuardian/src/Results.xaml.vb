@@ -54,7 +54,7 @@ Partial Public Class Results
             VerifyUserType()
             datTo.SelectedDate = Now
             ' The start date goes back the number of days held in the General/ShowLast setting.
-            datFrom.SelectedDate = DateAdd(DateInterval.Day, -CInt(MainWindow.GetVariable("General", "ShowLast")), Now)
+            datFrom.SelectedDate = DateAdd(DateInterval.Day, -CInt(MainWindow.GetVariable("General", "ShowLast")), Today)
             cmbResultsTests.ItemsSource = DAO.GetTests("", "")
             cmbResultsTests.SelectedIndex = 0
             cmbQCTests.ItemsSource = DAO.GetTests("", "")
@@ -177,9 +177,10 @@ Partial Public Class Results
                 Next
             End If
             ' If no listed section had a description, nothing follows "AND (", so it is cut off
-            ' and the filter is left without a section clause.
+            ' and replaced by a clause no row meets: the user sees no section's results.
             If Right(filter, 5) = "AND (" Then
                 filter = Mid(filter, 1, Len(filter) - 5)
+                filter = filter & "AND 1=0"
             End If
             ' Drops the last " OR " and closes the parenthesis opened above.
             If Right(filter, 3) = "OR " Then

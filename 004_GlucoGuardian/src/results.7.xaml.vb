@@ -432,9 +432,10 @@ Partial Public Class Results
             rptObj.txtPatient.Value = My.Resources.Resource.msg_Patient
             rptObj.txtResult.Value = My.Resources.Resource.msg_Result
             rptObj.txtService.Value = My.Resources.Resource.msg_Service
-            ' Replace here is case-sensitive and swaps every "of" in the page text, not only the
-            ' word between the page numbers.
-            rptObj.pageInfoTextBox.Value = Replace(rptObj.pageInfoTextBox.Value, "of", "de")
+            ' The word between the page numbers follows the interface language.
+            If My.Resources.Resource.Culture?.TwoLetterISOLanguageName = "es" Then
+                rptObj.pageInfoTextBox.Value = Replace(rptObj.pageInfoTextBox.Value, """ of """, """ de """)
+            End If
             Dim rptViewer As New ReportViewer(rptObj)
             rptViewer.Show()
         Catch ex As Exception

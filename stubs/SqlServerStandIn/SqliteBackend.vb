@@ -38,12 +38,11 @@ Public Class SqliteBackend
     Public Shared Function ToSqlite(sql As String) As String
         sql = Regex.Replace(sql, "\bINT(EGER)?\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?",
                             "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
-        sql = Regex.Replace(sql, "IDENT_CURRENT\s*\(\s*'(\w+)'\s*\)", "(SELECT seq FROM sqlite_sequence WHERE name='$1')", RegexOptions.IgnoreCase)
+        ' The batch runs on the one connection, under its lock: the last row id is this batch's.
+        sql = Regex.Replace(sql, "SCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", RegexOptions.IgnoreCase)
         ' Dates are kept as 'yyyy-MM-dd HH:mm:ss', which sorts and compares as the dates do.
         sql = Regex.Replace(sql, "'(\d{4})(\d{2})(\d{2}) (\d{2}:\d{2}:\d{2})'", "'$1-$2-$3 $4'")
         sql = Regex.Replace(sql, "'(\d{2})/(\d{2})/(\d{4}) (\d{2}:\d{2}:\d{2})'", "'$3-$2-$1 $4'")
-        Dim top = Regex.Match(sql, "^\s*SELECT\s+TOP\s+(\d+)\s+(.*?)\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-        If top.Success Then sql = "SELECT " & top.Groups(2).Value & " LIMIT " & top.Groups(1).Value
         Return sql
     End Function
 

@@ -21,16 +21,14 @@ Public Class DataLayerTests
         Assert.Equal(0, DAO.ExecuteSQL("DELETE FROM GG_patients WHERE PAT_id_patient=999"))
     End Sub
 
-    ' S2: the Messages page's IDENT_CURRENT and the Users page's TOP 1 ... DESC
+    ' S2: the Messages and Users pages' INSERT ...;SELECT SCOPE_IDENTITY(), and the last row's first column
     <Fact>
-    Public Sub GetSqlAnswersTopAndIdentCurrent()
-        DAO.ExecuteSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(1,'first','text','" & Format(now, "yyyyMMdd HH:mm:ss") & "')")
-        Dim first = CLng(DAO.GetSQL("SELECT IDENT_CURRENT ('GG_messages')"))
-        DAO.ExecuteSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(1,'second','text','" & Format(now, "yyyyMMdd HH:mm:ss") & "')")
-        Dim second = CLng(DAO.GetSQL("SELECT IDENT_CURRENT ('GG_messages')"))
+    Public Sub GetSqlAnswersTheNewRowsIdentityAndTheLastRow()
+        Dim first = CLng(DAO.GetSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(1,'first','text','" & Format(now, "yyyyMMdd HH:mm:ss") & "')" & ";SELECT SCOPE_IDENTITY()"))
+        Dim second = CLng(DAO.GetSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(1,'second','text','" & Format(now, "yyyyMMdd HH:mm:ss") & "')" & ";SELECT SCOPE_IDENTITY()"))
         Assert.Equal(first + 1, second)
-        Assert.Equal(CStr(second), DAO.GetSQL("SELECT TOP 1 MSG_id_message FROM GG_messages ORDER BY MSG_id_message DESC"))
-        Assert.Equal("second", DAO.GetSQL("SELECT MSG_subject FROM GG_messages WHERE MSG_id_message=" & second))
+        Assert.Equal(CStr(second), DAO.GetSQL("SELECT MSG_id_message FROM GG_messages ORDER BY MSG_id_message"))
+        Assert.Equal("first", DAO.GetSQL("SELECT MSG_subject FROM GG_messages WHERE MSG_id_message=" & first))
         Assert.Equal("", DAO.GetSQL("SELECT MSG_subject FROM GG_messages WHERE MSG_id_message=-1"))
     End Sub
 
@@ -61,13 +59,14 @@ Public Class DataLayerTests
         Assert.Empty(DAO.GetResults("RES_date BETWEEN '" & yesterday & " 00:00:00' AND '" & yesterday & " 23:59:59' AND GG_patients.PAT_id_patient=201", ""))
     End Sub
 
-    ' S3: the Messages page's send flow, then the recipient's list and the READED mark.
+    ' S3: the Messages page's send flow, with another user's message saved before the recipients
+    ' are linked, then the recipient's list and the READED mark.
     <Fact>
     Public Sub GetDestinationsCarriesTheRecipientsLoginAndTheSubject()
         DAO.ExecuteSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('Lab user','lab1','pw','LAB',1)")
         Dim recipient = DAO.GetUsers("USE_login='lab1'", "")(0)
-        DAO.ExecuteSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(1,'Control due','Run the QC','" & Format(now, "yyyyMMdd HH:mm:ss") & "')")
-        Dim idMessage = CLng(DAO.GetSQL("SELECT IDENT_CURRENT ('GG_messages')"))
+        Dim idMessage = CLng(DAO.GetSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(1,'Control due','Run the QC','" & Format(now, "yyyyMMdd HH:mm:ss") & "')" & ";SELECT SCOPE_IDENTITY()"))
+        DAO.ExecuteSQL("INSERT INTO GG_messages (USE_id_user,MSG_subject,MSG_message,MSG_date) VALUES(" & recipient.USE_id_user & ",'Other','text','" & Format(now, "yyyyMMdd HH:mm:ss") & "')")
         DAO.ExecuteSQL("INSERT INTO GG_destinations (MSG_id_message,USE_id_user_dest,MSD_status) VALUES(" & idMessage & "," & recipient.USE_id_user & ",'RECEIVED')")
 
         Dim received = Assert.Single(DAO.GetDestinations("USE_id_user_dest=" & recipient.USE_id_user, "MSG_date DESC"))
@@ -86,9 +85,12 @@ Public Class DataLayerTests
         Assert.Contains(template, Function(c) c.CFG_section = "Test" AndAlso c.CFG_variable = "GLU_ranges")
         Assert.All(template, Sub(c) Assert.Equal("admin", c.USE_login))
 
-        ' The Users tab takes the highest id plus one as the new user's, then inserts the user.
-        Dim userId = CLng(DAO.GetSQL("SELECT TOP 1 USE_id_user FROM GG_users ORDER BY USE_id_user DESC")) + 1
-        DAO.ExecuteSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('Manager','boss','pw','MANAGER',1)")
+        ' The Users tab inserts the user and takes the id the database gives it, here after the
+        ' user with the highest id was deleted.
+        DAO.ExecuteSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('Gone','gone','pw','LAB',1)")
+        DAO.ExecuteSQL("DELETE FROM GG_users WHERE USE_login='gone'")
+        Dim userId = CLng(DAO.GetSQL("INSERT INTO GG_users (USE_name,USE_login,USE_password,USE_type,USE_active) VALUES('Manager','boss','pw','MANAGER',1)" & ";SELECT SCOPE_IDENTITY()"))
+        Assert.Equal(userId, DAO.GetUsers("USE_login='boss'", "")(0).USE_id_user)
         For Each conf In template
             DAO.ExecuteSQL("INSERT INTO GG_configuration(USE_id_user,CFG_section,CFG_variable,CFG_value) VALUES(" & userId & ",'" & conf.CFG_section & "','" & conf.CFG_variable & "','" & conf.CFG_value & "')")
         Next

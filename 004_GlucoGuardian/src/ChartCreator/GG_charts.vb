@@ -30,7 +30,7 @@ Public Class GG_charts
     Public AxisYMinValue As String 'establece el valor mínimo a mostrar en el eje Y si no se usa el auto range
     Public AxisYMaxValue As String 'establece el valor máximo a mostrar en el eje Y si no se usa el auto range
     Public AxisXStep As Integer
-    Public AxisYStep As Integer
+    Public AxisYStep As Double
     Public axisXIsDate As Boolean 'establece si el eje X contiene objetos de tipo fecha
     Public legendPosition As legendPositions 'permite especificart en qué posición aparece la leyenda del chart
     Public chartType As chartTypes  'define el tipo de gráfica a crear
@@ -199,7 +199,7 @@ Public Class GG_charts
         Try
             'Pintar graficas
             If lstResults.Count = 0 Then Exit Sub
-            If lstPointRanges.Count > 0 Then
+            If namesSeries.Count > 0 Then
                 'contador para recorrer correctamente la lista de rangos a pintar para cada serie
                 Dim contRange As Integer = 0 'se usa para saber hasta qué elemento de la lista de rangos hay que llegar para dibujar
                 Dim lstLimit As Integer = 0
