@@ -17,7 +17,7 @@ Partial Public Class Results
 #Region "Charts"
 
     ''' <summary>
-    ''' Rebuilds the QC ranges chart from the rows the grid holds in Items. Results with RESU_TES_ID
+    ''' Rebuilds the QC ranges chart from the rows the grid holds in Items. Results with TES_id_test
     ''' 1, 2 and 3 go into separate point series. They are drawn over three fixed coloured bands on
     ''' a 0 to 100 deviation axis.
     ''' </summary>
@@ -246,7 +246,7 @@ Partial Public Class Results
 
                 'For the series color is using this color. The color will be setted in the definitive chart creation
                 'Gets the results of the first type of test
-                Dim selectSerie As IEnumerable(Of GG_results) = (From s As GG_results In arrayItem Where s.RESU_TES_ID = 1 Select s)
+                Dim selectSerie As IEnumerable(Of GG_results) = (From s As GG_results In arrayItem Where s.TES_id_test = 1 Select s)
 
                 'Adds the serie 1
                 GGchart.namesSeries.Add("")
@@ -270,7 +270,7 @@ Partial Public Class Results
                 seriesValues = New List(Of Double)
 
                 'Gets the results of the second type of test
-                Dim selectSerie2 As IEnumerable(Of GG_results) = (From s As GG_results In arrayItem Where s.RESU_TES_ID = 2 Select s)
+                Dim selectSerie2 As IEnumerable(Of GG_results) = (From s As GG_results In arrayItem Where s.TES_id_test = 2 Select s)
 
                 'Adds the serie 2
                 GGchart.namesSeries.Add("")
@@ -291,7 +291,7 @@ Partial Public Class Results
                 seriesValues = New List(Of Double)
 
                 'Gets the results of the third type of test
-                Dim selectSerie3 As IEnumerable(Of GG_results) = (From s As GG_results In arrayItem Where s.RESU_TES_ID = 3 Select s)
+                Dim selectSerie3 As IEnumerable(Of GG_results) = (From s As GG_results In arrayItem Where s.TES_id_test = 3 Select s)
 
                 'Adds the serie 3
                 GGchart.namesSeries.Add("")
@@ -540,7 +540,7 @@ Partial Public Class Results
                 GGchart.lstValues.Add(seriesValues)
 
                 ' Unlike the QC ranges chart, this series takes every row regardless of
-                ' RESU_TES_ID. All rows are therefore measured against the same mean and SD.
+                ' TES_id_test. All rows are therefore measured against the same mean and SD.
                 GGchart.lstResults.Add(arrayItem.Cast(Of Object))
                 GGchart.lstPointRanges.Add(New GG_results)
                 GGchart.lstPointRanges.Add(New GG_results)

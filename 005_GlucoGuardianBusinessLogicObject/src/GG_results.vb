@@ -276,14 +276,4 @@ Public Class GG_results
         End Get
     End Property
 
-    ''' <summary>
-    ''' The result's test, by which the QC ranges chart splits its points into series. Worked out
-    ''' from the row's own fields, so it is not on the service's wire.
-    ''' </summary>
-    ReadOnly Property RESU_TES_ID() As Int32
-        Get
-            Return Me._TES_id_test
-        End Get
-    End Property
-
 End Class
