@@ -961,13 +961,13 @@ Public Class GG_Service
             command = New SqlCommand(strSQL, connection)
             connection.Open()
 
-            Dim parameter As New SqlParameter("@USE_id_user", SqlDbType.BigInt)
-            parameter.Value = obj_User.USE_id_user
-            command.Parameters.Add(parameter)
+            Dim idParameter As New SqlParameter("@USE_id_user", SqlDbType.BigInt)
+            idParameter.Value = obj_User.USE_id_user
+            command.Parameters.Add(idParameter)
 
-            Dim par1 As New SqlParameter("@USE_logo", SqlDbType.Image)
-            par1.Value = If(CObj(obj_User.USE_logo), DBNull.Value)
-            command.Parameters.Add(par1)
+            Dim logoParameter As New SqlParameter("@USE_logo", SqlDbType.Image)
+            logoParameter.Value = If(CObj(obj_User.USE_logo), DBNull.Value)
+            command.Parameters.Add(logoParameter)
 
             output = command.ExecuteNonQuery 'Return 1 if the insertion is possible
         Catch ex As Exception
