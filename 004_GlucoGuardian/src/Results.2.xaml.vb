@@ -87,17 +87,17 @@ Partial Public Class Results
                 CVGrid = 0
             End If
 
-            Dim maxRes As Long = lstResults.Where(AddressOf MatchesCurrentTypeAndTest).Select(AddressOf SelectResultRow).Count()
+            Dim maxRes As Long = lstResults.Where(AddressOf MatchesCurrentTypeAndTest).Count()
 
             btnTotal.Content = My.Resources.Resource.msg_Total & ": " & N & " / " & maxRes
 
-            media = If(maxRes = 0, 0, lstResults.Where(AddressOf MatchesTypeAndTestForRow).Select(AddressOf SelectResultEntry).Sum(Function(r) r.RES_result) / maxRes)
+            media = If(maxRes = 0, 0, lstResults.Where(AddressOf MatchesCurrentTypeAndTest).Sum(Function(r) r.RES_result) / maxRes)
 
             ' The format gives one decimal and a group separator, so 1234.56 shows as "1,234.6".
             btnAverage.Content = My.Resources.Resource.msg_Average & ": " & Format(avgGrid, "###,##0.#") & " / " & Format(media, "###,##0.#")
 
             If Not maxRes = 0 Then
-                For Each c As GG_results In lstResults.Where(AddressOf MatchesSelectedTypeAndTest).Select(AddressOf SelectResultElement)
+                For Each c As GG_results In lstResults.Where(AddressOf MatchesCurrentTypeAndTest)
                     sd = sd + ((c.RES_result - media) ^ 2)
                 Next
                 sd = Math.Sqrt(sd / maxRes)
@@ -125,26 +125,6 @@ Partial Public Class Results
     ''' </summary>
     Private Function MatchesCurrentTypeAndTest(ByVal res As GG_results) As Boolean
         Return res.RES_type = currentType And res.TES_id_test = currentTest
-    End Function
-
-    Private Function MatchesTypeAndTestForRow(ByVal res As GG_results) As Boolean
-        Return MatchesCurrentTypeAndTest(res)
-    End Function
-
-    Private Function MatchesSelectedTypeAndTest(ByVal res As GG_results) As Boolean
-        Return MatchesCurrentTypeAndTest(res)
-    End Function
-
-    Private Function SelectResultRow(ByVal res As GG_results) As GG_results
-        Return res
-    End Function
-
-    Private Function SelectResultEntry(ByVal res As GG_results) As GG_results
-        Return res
-    End Function
-
-    Private Function SelectResultElement(ByVal res As GG_results) As GG_results
-        Return res
     End Function
 
     Private Sub InitializeCombos()
