@@ -105,7 +105,6 @@ Partial Public Class MainWindow
 
     Public Shared Sub ShowMessage(ByVal strMessage As String)
         Try
-            Dim radWin As New RadWindow()
             RadWindow.Alert(strMessage)
 
         Catch ex As Exception
