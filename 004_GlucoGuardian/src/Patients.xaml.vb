@@ -91,7 +91,7 @@ Public Class Patients
             ' first. The insert in SaveResult writes those same values, so manual results appear
             ' here.
             lstResults = New Telerik.Windows.Data.QueryableCollectionView(New ObservableCollection(Of Business.Logic.Objects.GG_results)(GlucoGuardian_DAO.DAO.GetResults("GG_tests.TES_id_test=1 AND RES_type='RES' AND GG_patients.PAT_id_patient=" & CType(objPAT.PAT_id_patient, String), "RES_date DESC")))
-            lblPatient.Content = objPAT.PAT_surname & ", " & objPAT.PAT_name & "  [" & CType(objPAT.PAT_history_number, String) & "]"
+            lblPatient.Content = objPAT.PAT_surname & ", " & objPAT.PAT_name & "  [" & objPAT.PAT_history_number & "]"
 
             ' The grid, the data form and the chart all read this one view, so the form edits the
             ' same objects the grid shows.
